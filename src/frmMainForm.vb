@@ -7,6 +7,8 @@ Public Class frmMainForm
     Private Const SW_HIDE As Integer = 0
     ' Set by Exit, so that Close to Taskbar doesn't hold the window open.
     Private _exiting As Boolean
+    ' Set while a minimised window is restored before it hides, so that it shows again restored.
+    Private _hideWhenRestored As Boolean
 
     Private Sub OnFormResized(ByVal sender As KryptonForm, ByVal e As System.EventArgs) Handles Me.Resize
         ' The list fills the area below the ribbon, e.g. height 500 with a 143-high ribbon gives a
@@ -90,6 +92,11 @@ Public Class frmMainForm
         End If
     End Sub
 
+    Private Sub OnWindowClosed(ByVal sender As KryptonForm, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        ' Otherwise the tray icon outlives the window.
+        icoTaskbar.Dispose()
+    End Sub
+
     Private Sub OnExit(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click, KryptonContextMenuItem9.Click
         _exiting = True
         Me.Close()
@@ -111,7 +118,10 @@ Public Class frmMainForm
 
     Private Sub OnMinimised(ByVal sender As KryptonForm, ByVal e As System.EventArgs) Handles Me.Resize
         If Me.WindowState = FormWindowState.Minimized AndAlso chkHideOnMinimise.Checked Then
+            _hideWhenRestored = True
             Me.WindowState = FormWindowState.Normal
+        ElseIf _hideWhenRestored AndAlso Me.WindowState = FormWindowState.Normal Then
+            _hideWhenRestored = False
             Me.Hide()
         End If
     End Sub
@@ -143,11 +153,17 @@ Public Class frmMainForm
         lstProcesses.BeginUpdate()
         lstProcesses.Items.Clear()
         For Each p In Process.GetProcesses()
-            Dim entry = p.ProcessName & " (" & p.Id & ")"
-            lstProcesses.SetSelected(lstProcesses.Items.Add(entry), selected.Contains(entry))
+            Try
+                Dim entry = p.ProcessName & " (" & p.Id & ")"
+                lstProcesses.SetSelected(lstProcesses.Items.Add(entry), selected.Contains(entry))
+            Catch ex As InvalidOperationException
+                ' It exited while the list was read.
+            End Try
         Next
         lstProcesses.TopIndex = Math.Min(top, lstProcesses.Items.Count - 1)
         lstProcesses.EndUpdate()
+        ' Clearing the list raises no selection change, and a selected process may have ended.
+        OnListBoxItemSelected(lstProcesses, EventArgs.Empty)
     End Sub
 
     Private Sub OnRefresh(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRefresh.Click, tmrATM.Tick

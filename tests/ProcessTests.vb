@@ -1,46 +1,48 @@
 Imports Advanced_Task_Manager
 
-''' <summary>The process jobs, on child processes that the tests start themselves.</summary>
+''' <summary>The process jobs, on two child processes that each test starts itself.</summary>
 Public Class ProcessTests
     Implements IDisposable
-    Private ReadOnly _children As New List(Of Process)
-
-    Private Function StartChild() As Process
-        Dim child = Process.Start("sleep", "300")
-        _children.Add(child)
-        Return child
-    End Function
+    Private ReadOnly _first As Process = Process.Start("sleep", "300")
+    Private ReadOnly _second As Process = Process.Start("sleep", "300")
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each child In _children.Where(Function(c) Not c.HasExited)
+        For Each child In {_first, _second}.Where(Function(c) Not c.HasExited)
             child.Kill()
         Next
     End Sub
 
+    Private Shared Function Entry(ByVal child As Process) As String
+        Return "sleep (" & child.Id & ")"
+    End Function
+
+    ''' <summary>Shows the window, refreshes its list and selects the given children in it.</summary>
+    Private Shared Function ShowWithSelected(ByVal ParamArray children() As Process) As frmMainForm
+        Dim form = ShowMainForm()
+        form.btnRefresh.PerformClick()
+        For Each child In children
+            form.lstProcesses.SetSelected(form.lstProcesses.Items.IndexOf(Entry(child)), True)
+        Next
+        Return form
+    End Function
+
     <Fact>
     Public Sub Refresh_ListsChildrenAndKeepsTheSelectedOne()
-        Using form = ShowMainForm()
-            Dim first = StartChild(), second = StartChild()
+        Using form = ShowWithSelected(_second)
+            _first.Kill()
+            _first.WaitForExit()
             form.btnRefresh.PerformClick()
-            SelectEntry(form, second)
-            first.Kill()
-            first.WaitForExit()
-            form.btnRefresh.PerformClick()
-            Assert.Equal({"sleep (" & second.Id & ")"}, form.lstProcesses.SelectedItems.Cast(Of String)())
-            Assert.DoesNotContain("sleep (" & first.Id & ")", form.lstProcesses.Items.Cast(Of String)())
+            Assert.Equal({Entry(_second)}, form.lstProcesses.SelectedItems.Cast(Of String)())
+            Assert.DoesNotContain(Entry(_first), form.lstProcesses.Items.Cast(Of String)())
             Assert.Equal("ProcessSelected", form.rbnMainRibbon.SelectedContext)
         End Using
     End Sub
 
     <Fact>
     Public Sub KillSelected_EndsThemAndReportsOneThatHadExited()
-        Using form = ShowMainForm()
-            Dim gone = StartChild(), running = StartChild()
-            form.btnRefresh.PerformClick()
-            SelectEntry(form, gone)
-            SelectEntry(form, running)
-            gone.Kill()
-            gone.WaitForExit()
+        Using form = ShowWithSelected(_first, _second)
+            _first.Kill()
+            _first.WaitForExit()
             Dim report As String = Nothing
             Answer = Sub(box)
                          ' Mono's message box keeps its text in this field.
@@ -48,38 +50,33 @@ Public Class ProcessTests
                          box.Close()
                      End Sub
             form.btnKillSel.PerformClick()
-            Assert.True(running.WaitForExit(5000))
-            Assert.StartsWith("sleep (" & gone.Id & ")", report)
-            Assert.DoesNotContain("sleep (" & running.Id & ")", report)
-            Assert.DoesNotContain("sleep (" & running.Id & ")", form.lstProcesses.Items.Cast(Of String)())
+            Assert.True(_second.WaitForExit(5000))
+            Assert.StartsWith(Entry(_first), report)
+            Assert.DoesNotContain(Entry(_second), report)
+            Assert.DoesNotContain(Entry(_second), form.lstProcesses.Items.Cast(Of String)())
+            Assert.Equal("", form.rbnMainRibbon.SelectedContext)
         End Using
     End Sub
 
     <Fact>
     Public Sub ChangePriority_SetsTheCommandChosenInTheDialog()
-        Using form = ShowMainForm()
-            Dim child = StartChild()
-            form.btnRefresh.PerformClick()
-            SelectEntry(form, child)
+        Using form = ShowWithSelected(_first)
             Answer = Sub(dialog)
                          Assert.Equal(form.tskPrioritySelect.WindowTitle, dialog.Text)
                          dialog.Controls(0).Controls.OfType(Of Button)().Single(Function(b) b.Text = "Below Normal").PerformClick()
                      End Sub
             form.btnPriority.PerformClick()
-            child.Refresh()
-            Assert.Equal(ProcessPriorityClass.BelowNormal, child.PriorityClass)
+            _first.Refresh()
+            Assert.Equal(ProcessPriorityClass.BelowNormal, _first.PriorityClass)
         End Using
     End Sub
 
     <Fact>
     Public Sub HideSelected_LeavesAProcessWithoutAMainWindowAlone()
-        Using form = ShowMainForm()
-            Dim child = StartChild()
-            form.btnRefresh.PerformClick()
-            SelectEntry(form, child)
+        Using form = ShowWithSelected(_first)
             form.btnHideSel.PerformClick()
             Assert.Equal(0, DialogsShown)
-            Assert.False(child.HasExited)
+            Assert.False(_first.HasExited)
         End Using
     End Sub
 End Class

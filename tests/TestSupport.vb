@@ -44,8 +44,4 @@ Friend Module TestSupport
             Threading.Thread.Sleep(10)
         Loop
     End Sub
-
-    Friend Sub SelectEntry(ByVal form As frmMainForm, ByVal child As Process)
-        form.lstProcesses.SetSelected(form.lstProcesses.Items.IndexOf("sleep (" & child.Id & ")"), True)
-    End Sub
 End Module
