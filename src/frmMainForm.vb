@@ -11,9 +11,9 @@ Public Class frmMainForm
     Private _hideWhenRestored As Boolean
 
     Private Sub OnFormResized(ByVal sender As KryptonForm, ByVal e As System.EventArgs) Handles Me.Resize
-        ' The list fills the area below the ribbon, e.g. height 500 with a 143-high ribbon gives a
-        ' 357-high list at y 143.
-        lstProcesses.Size = New Size(Me.Size.Width, Me.Size.Height - rbnMainRibbon.Size.Height)
+        ' The list fills the client area below the ribbon, e.g. a client height of 500 with a 143-high
+        ' ribbon gives a 357-high list at y 143.
+        lstProcesses.Size = New Size(Me.ClientSize.Width, Me.ClientSize.Height - rbnMainRibbon.Size.Height)
         lstProcesses.Location = New Point(0, rbnMainRibbon.Size.Height)
     End Sub
 
@@ -22,7 +22,7 @@ Public Class frmMainForm
     ''' again here.
     ''' </summary>
     Private Sub OnRibbonMinimiseChanged(ByVal sender As Ribbon.KryptonRibbon, ByVal e As System.EventArgs) Handles rbnMainRibbon.MinimizedModeChanged
-        lstProcesses.Size = New Size(Me.Size.Width, Me.Size.Height - rbnMainRibbon.Size.Height)
+        lstProcesses.Size = New Size(Me.ClientSize.Width, Me.ClientSize.Height - rbnMainRibbon.Size.Height)
         lstProcesses.Location = New Point(0, rbnMainRibbon.Size.Height)
     End Sub
 

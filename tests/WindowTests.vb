@@ -21,13 +21,15 @@ Public Class WindowTests
             ' The designed 143-high ribbon, scaled to this display's font.
             Dim ribbonHeight = form.rbnMainRibbon.Height
             form.Size = New Size(640, 500)
-            Assert.Equal(New Rectangle(0, ribbonHeight, 640, 500 - ribbonHeight), form.lstProcesses.Bounds)
+            ' The title bar and borders are outside the client area, and the list stays inside it.
+            Dim client = form.ClientSize
+            Assert.Equal(New Rectangle(0, ribbonHeight, client.Width, client.Height - ribbonHeight), form.lstProcesses.Bounds)
             form.rbnMainRibbon.MinimizedMode = True
             Dim minimisedHeight = form.rbnMainRibbon.Height
             Assert.InRange(minimisedHeight, 1, ribbonHeight - 1)
-            Assert.Equal(New Rectangle(0, minimisedHeight, 640, 500 - minimisedHeight), form.lstProcesses.Bounds)
+            Assert.Equal(New Rectangle(0, minimisedHeight, client.Width, client.Height - minimisedHeight), form.lstProcesses.Bounds)
             form.rbnMainRibbon.MinimizedMode = False
-            Assert.Equal(New Rectangle(0, ribbonHeight, 640, 500 - ribbonHeight), form.lstProcesses.Bounds)
+            Assert.Equal(New Rectangle(0, ribbonHeight, client.Width, client.Height - ribbonHeight), form.lstProcesses.Bounds)
         End Using
     End Sub
 

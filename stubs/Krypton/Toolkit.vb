@@ -49,6 +49,8 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         Public Sub New()
             DrawMode = DrawMode.OwnerDrawFixed
+            ' Fills the bounds that it is given, not a whole number of rows.
+            IntegralHeight = False
             ItemStyle = ButtonStyle.LowProfile
         End Sub
 
