@@ -1,6 +1,6 @@
 Imports Advanced_Task_Manager
 
-''' <summary>The process jobs, on two child processes that each test starts itself.</summary>
+''' <summary>The Processes tab's commands and the refresh, on two child processes that each test starts itself.</summary>
 Public Class ProcessTests
     Implements IDisposable
     Private ReadOnly _first As Process = Process.Start("sleep", "300")
